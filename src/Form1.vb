@@ -14,7 +14,7 @@ Public Class Form1
     Dim fileFormat As ImageFormat
     
     Private Function getName(ByVal ftName As String) As String
-        Dim first As String = ftName.Substring(ftName.LastIndexOf("\") + 1)
+        Dim first As String = ftName.Substring(ftName.LastIndexOf(Path.DirectorySeparatorChar) + 1)
         ' The name must contain a dot, or LastIndexOf gives -1 and Substring throws; for example
         ' "C:\pics\a.b.png" gives "a.b".
         Dim final As String = first.Substring(0, first.LastIndexOf("."))
@@ -50,10 +50,10 @@ Public Class Form1
         For Each filename As String In fileList
             Try
                 Dim sourceImage As System.Drawing.Image
-                sourceImage = Image.FromFile(filename)
                 ' For example, folder "D:\out", file "C:\pics\cat.png" and target "ico" give
                 ' "D:\out\cat.ico", keeping the combo text's case.
-                outpath = String.Format("{0}\{1}.{2}", filePath, getName(filename), destGS)
+                outpath = Path.Combine(filePath, String.Format("{0}.{1}", getName(filename), destGS))
+                sourceImage = Image.FromFile(filename)
                 sourceImage.Save(outpath, fileFormat)
                 filejs = filejs + 1
                 Result.Items.Add(String.Format("已经成功转换了 {0}!", outpath))

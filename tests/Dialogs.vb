@@ -1,0 +1,47 @@
+' Answers the modal windows that a click opens, from a timer, as a user at the screen would.
+Module Dialogs
+    Private Function All(c As Control) As IEnumerable(Of Control)
+        Return {c}.Concat(c.Controls.Cast(Of Control)().SelectMany(AddressOf All))
+    End Function
+
+    ' Runs act; a message box it shows is closed, and what it said is returned, any other modal
+    ' window is handed to respond.
+    Function Answer(act As Action, Optional respond As Action(Of Form) = Nothing) As String
+        Dim said As String = Nothing
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not seen.Contains(x)).ToList()
+                                   seen.Add(f)
+                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                   If text Is Nothing Then
+                                       respond(f)
+                                   Else
+                                       said = text.GetValue(f)
+                                       f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        act()
+        t.Stop()
+        Return said
+    End Function
+
+    ' Types the pictures' full paths into the open dialog's file name box and opens them.
+    Sub OpenFiles(dialog As Form, files As String())
+        All(dialog).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text =
+            String.Join(" ", files.Select(Function(f) """" & f & """"))
+        Press(dialog, "Open")
+    End Sub
+
+    Sub ChooseFolder(dialog As Form, folder As String)
+        Dim owner = dialog.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)
+        CType(owner, FolderBrowserDialog).SelectedPath = folder
+        Press(dialog, "OK")
+    End Sub
+
+    Private Sub Press(dialog As Form, button As String)
+        All(dialog).OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+    End Sub
+End Module
