@@ -35,7 +35,7 @@ Public Class Form1
     Private Sub SelectConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectConvert.Click
         'CALL OPEN SOURCEpICTURE AND SAVE
         Result.Items.Clear()
-        If PictureFolder.Text = String.Empty = True Then
+        If PictureFolder.Text = String.Empty = True OrElse fileList Is Nothing Then
             Exit Sub
         End If
         If NeedSaveFolder.Text = String.Empty = True Then
@@ -49,12 +49,23 @@ Public Class Form1
         Dim outpath As String = String.Empty
         For Each filename As String In fileList
             Try
-                Dim sourceImage As System.Drawing.Image
                 ' For example, folder "D:\out", file "C:\pics\cat.png" and target "ico" give
                 ' "D:\out\cat.ico", keeping the combo text's case.
                 outpath = Path.Combine(filePath, String.Format("{0}.{1}", getName(filename), destGS))
-                sourceImage = Image.FromFile(filename)
-                sourceImage.Save(outpath, fileFormat)
+                Using sourceImage As System.Drawing.Image = Image.FromFile(filename)
+                    If fileFormat.Equals(ImageFormat.Icon) Then
+                        ' GDI+ has no icon encoder, so an icon is written through the Icon class; an icon
+                        ' is at most 256 pixels a side, so a larger picture is scaled down to fit.
+                        Dim scale As Double = Math.Min(1, 256 / Math.Max(sourceImage.Width, sourceImage.Height))
+                        Using picture As New Bitmap(sourceImage, CInt(sourceImage.Width * scale), CInt(sourceImage.Height * scale)),
+                              iconImage As System.Drawing.Icon = System.Drawing.Icon.FromHandle(picture.GetHicon()),
+                              stream As New FileStream(outpath, FileMode.Create)
+                            iconImage.Save(stream)
+                        End Using
+                    Else
+                        sourceImage.Save(outpath, fileFormat)
+                    End If
+                End Using
                 filejs = filejs + 1
                 Result.Items.Add(String.Format("已经成功转换了 {0}!", outpath))
             Catch fileNotFound As System.IO.FileNotFoundException
@@ -82,7 +93,7 @@ Public Class Form1
         Dim oFileDialog As New OpenFileDialog
         With oFileDialog
             .Title = "选择图片"
-            .Filter = String.Format("所有 {0} 图片|*." & origGS, origGS)
+            .Filter = String.Format("所有 {0} 图片|*.{1};*.{2}", origGS, origGS.ToLower, origGS.ToUpper)
             .RestoreDirectory = True
             .ValidateNames = True
             .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyPictures)

@@ -8,6 +8,8 @@ Public Class Form1Tests
 
     Public Sub New()
         Directory.CreateDirectory(out)
+        ' The open dialog starts in the pictures folder, which Mono takes from this variable.
+        Environment.SetEnvironmentVariable("XDG_PICTURES_DIR", pics)
         form.Show()
     End Sub
 
@@ -16,18 +18,24 @@ Public Class Form1Tests
         Directory.Delete(pics, True)
     End Sub
 
-    Private Function Picture(name As String) As String
+    Private Function Picture(name As String, Optional width As Integer = 8, Optional height As Integer = 6) As String
         Dim file = Path.Combine(pics, name)
-        Using b As New Bitmap(8, 6)
+        Using b As New Bitmap(width, height)
             b.Save(file, Imaging.ImageFormat.Png)
         End Using
         Return file
     End Function
 
-    Private Sub PickPictures(source As String, ParamArray files As String())
+    ' Picks the files in the open dialog and returns the names that it listed.
+    Private Function PickPictures(source As String, ParamArray files As String()) As String()
+        Dim shown As String() = Nothing
         form.ComboBox1.SelectedItem = source
-        Answer(AddressOf form.SelectImage.PerformClick, Sub(d) OpenFiles(d, files))
-    End Sub
+        Answer(AddressOf form.SelectImage.PerformClick, Sub(d) Listed(d, Sub(names)
+                                                                          shown = names
+                                                                          OpenFiles(d, files)
+                                                                      End Sub))
+        Return shown
+    End Function
 
     Private Sub PickFolder(target As String)
         form.ComboBox2.SelectedItem = target
@@ -47,7 +55,9 @@ Public Class Form1Tests
     Sub SelectImageWantsASourceFormatThenShowsThePicturesFolder()
         Assert.Equal("请先选择图片源格式!", Answer(AddressOf form.SelectImage.PerformClick))
         Assert.Same(form.ComboBox1, form.ActiveControl)
-        PickPictures("PNG", Picture("a.png"), Picture("b.png"))
+        Dim shown = PickPictures("PNG", Picture("a.png"), Picture("C.PNG"))
+        Assert.Contains("a.png", shown)
+        Assert.Contains("C.PNG", shown)
         Assert.Equal(pics, form.PictureFolder.Text)
     End Sub
 
@@ -75,6 +85,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Sub ConvertToIcoWritesRealIconsOfAtMost256Pixels()
+        PickPictures("PNG", Picture("a.png"), Picture("big.png", 600, 300))
+        PickFolder("ico")
+        Answer(AddressOf form.SelectConvert.PerformClick)
+        Using small As New Icon(Path.Combine(out, "a.ico")), big As New Icon(Path.Combine(out, "big.ico"))
+            Assert.Equal(New Size(8, 6), small.Size)
+            Assert.Equal(128, big.Height)
+        End Using
+    End Sub
+
+    <Fact>
     Sub ConvertListsAFileThatIsNoPictureAsFailed()
         Dim bad = Path.Combine(pics, "bad.png")
         File.WriteAllText(bad, "no picture")
@@ -89,6 +110,10 @@ Public Class Form1Tests
 
     <Fact>
     Sub ConvertDoesNothingWithoutAFolderAndRefusesTheSameFormat()
+        Assert.Null(Answer(AddressOf form.SelectConvert.PerformClick))
+        Assert.Empty(form.Result.Items)
+        form.PictureFolder.Text = pics
+        PickFolder("JPG")
         Assert.Null(Answer(AddressOf form.SelectConvert.PerformClick))
         Assert.Empty(form.Result.Items)
         PickPictures("PNG", Picture("a.png"))
