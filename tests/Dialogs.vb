@@ -35,18 +35,10 @@ Module Dialogs
         Press(dialog, "Open")
     End Sub
 
-    ' Once the open dialog lists its folder, hands the names of the files that it lists on.
-    Sub Listed(dialog As Form, names As Action(Of String()))
-        Dim view = All(dialog).OfType(Of ListView)().Single()
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               If view.Items.Count > 0 Then
-                                   t.Stop()
-                                   names(view.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray())
-                               End If
-                           End Sub
-        t.Start()
-    End Sub
+    ' The names of the files that the open dialog lists.
+    Function Listed(dialog As Form) As String()
+        Return All(dialog).OfType(Of ListView)().Single().Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToArray()
+    End Function
 
     Sub ChooseFolder(dialog As Form, folder As String)
         Dim owner = dialog.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialog)

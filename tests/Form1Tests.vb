@@ -30,10 +30,10 @@ Public Class Form1Tests
     Private Function PickPictures(source As String, ParamArray files As String()) As String()
         Dim shown As String() = Nothing
         form.ComboBox1.SelectedItem = source
-        Answer(AddressOf form.SelectImage.PerformClick, Sub(d) Listed(d, Sub(names)
-                                                                          shown = names
-                                                                          OpenFiles(d, files)
-                                                                      End Sub))
+        Answer(AddressOf form.SelectImage.PerformClick, Sub(d)
+                                                           shown = Listed(d)
+                                                           OpenFiles(d, files)
+                                                       End Sub)
         Return shown
     End Function
 
