@@ -12,13 +12,19 @@ Module Dialogs
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not seen.Contains(x)).ToList()
-                                   seen.Add(f)
                                    Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                                   If text Is Nothing Then
-                                       respond(f)
-                                   Else
+                                   Dim thumbnails = Listing(f)
+                                   If text IsNot Nothing Then
+                                       seen.Add(f)
                                        said = text.GetValue(f)
                                        f.Close()
+                                   ElseIf thumbnails IsNot Nothing AndAlso Threading.Monitor.TryEnter(thumbnails) Then
+                                       seen.Add(f)
+                                       Try
+                                           respond(f)
+                                       Finally
+                                           Threading.Monitor.Exit(thumbnails)
+                                       End Try
                                    End If
                                Next
                            End Sub
@@ -26,6 +32,18 @@ Module Dialogs
         act()
         t.Stop()
         Return said
+    End Function
+
+    ' Mono's file dialog lists its folder, then makes the pictures' thumbnails on a thread that holds
+    ' a lock while it waits for the window, and closing the dialog waits for that lock. So a dialog is
+    ' answered once its folder is listed and while the test holds that lock, else on a later tick.
+    ' Returns that lock, or Nothing while the folder is not listed yet.
+    Private Function Listing(dialog As Form) As Object
+        Dim hidden = BindingFlags.Instance Or BindingFlags.NonPublic
+        Dim view = All(dialog).OfType(Of ListView)().SingleOrDefault()
+        If view Is Nothing Then Return New Object
+        Dim creator = view.GetType().GetField("thumbCreator", hidden).GetValue(view)
+        Return creator?.GetType().GetField("lockobject", hidden).GetValue(creator)
     End Function
 
     ' Types the pictures' full paths into the open dialog's file name box and opens them.
