@@ -13,12 +13,11 @@ Public Class Form1
     Dim filejs As Integer
     Dim fileFormat As ImageFormat
     
-    Private Function getName(ByVal ftName As String) As String
-        Dim first As String = ftName.Substring(ftName.LastIndexOf(Path.DirectorySeparatorChar) + 1)
+    Private Function getName(ByVal fullName As String) As String
+        Dim fileName As String = fullName.Substring(fullName.LastIndexOf(Path.DirectorySeparatorChar) + 1)
         ' The name must contain a dot, or LastIndexOf gives -1 and Substring throws; for example
         ' "C:\pics\a.b.png" gives "a.b".
-        Dim final As String = first.Substring(0, first.LastIndexOf("."))
-        Return final
+        Return fileName.Substring(0, fileName.LastIndexOf("."))
     End Function
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -45,7 +44,6 @@ Public Class Form1
             MessageBox.Show("抱歉，目标格式不能与源格式相同", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Dim aaa As String
         Dim outpath As String = String.Empty
         For Each filename As String In fileList
             Try
@@ -74,8 +72,7 @@ Public Class Form1
                 Result.Items.Add(String.Format("已经转换 {0} 失败! 原因: {1}!", outpath, ex.ToString()))
             End Try
         Next
-        aaa = String.Format("转换已经完成!", fileList.Length)
-        MessageBox.Show(aaa, My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        MessageBox.Show("转换已经完成!", My.Application.Info.Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Result.Items.Add(String.Empty)
         Result.Items.Add(String.Format("一共成功转换了 {0} 个图片! ", filejs.ToString))
         ' The count is kept across the loop only, so it must be reset before the next run.
@@ -128,18 +125,18 @@ Public Class Form1
     Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
         destGS = ComboBox2.SelectedItem
         ' Upper-casing lets the "ico" item match "ICO".
-        Dim ccc As String = destGS.ToUpper
-        If ccc = "BMP" Then
+        Dim formatName As String = destGS.ToUpper
+        If formatName = "BMP" Then
             fileFormat = ImageFormat.Bmp
-        ElseIf ccc = "EMF" Then
+        ElseIf formatName = "EMF" Then
             fileFormat = ImageFormat.Emf
-        ElseIf ccc = "GIF" Then
+        ElseIf formatName = "GIF" Then
             fileFormat = ImageFormat.Gif
-        ElseIf ccc = "JPG" Then
+        ElseIf formatName = "JPG" Then
             fileFormat = ImageFormat.Jpeg
-        ElseIf ccc = "PNG" Then
+        ElseIf formatName = "PNG" Then
             fileFormat = ImageFormat.Png
-        ElseIf ccc = "ICO" Then
+        ElseIf formatName = "ICO" Then
             fileFormat = ImageFormat.Icon
         End If
     End Sub
