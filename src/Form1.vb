@@ -34,10 +34,10 @@ Public Class Form1
     Private Sub SelectConvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectConvert.Click
         'CALL OPEN SOURCEpICTURE AND SAVE
         Result.Items.Clear()
-        If PictureFolder.Text = String.Empty = True OrElse fileList Is Nothing Then
+        If PictureFolder.Text = String.Empty OrElse fileList Is Nothing Then
             Exit Sub
         End If
-        If NeedSaveFolder.Text = String.Empty = True Then
+        If NeedSaveFolder.Text = String.Empty Then
             Exit Sub
         End If
         If destGS = origGS Then
@@ -79,7 +79,7 @@ Public Class Form1
         filejs = 0
     End Sub
 
-    Private Sub SelectImage_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectImage.Click
+    Private Sub SelectImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectImage.Click
         ' Before any selection origGS is Nothing, which VB's = treats as equal to String.Empty, so
         ' this check also covers that case.
         If origGS = String.Empty Then
